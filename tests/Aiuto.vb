@@ -1,0 +1,99 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' What the tests share: a new database made from src/Fatture.sql, SQL run and read through the
+''' library's own cOdbcDB, and the answers to the modal dialogs.
+''' </summary>
+Friend Module Aiuto
+
+    Friend ReadOnly Messaggi As New List(Of String)
+
+    ''' <summary>
+    ''' Makes a new database from the schema and returns the Jet connection string on it.
+    ''' </summary>
+    Friend Function NuovoDb() As String
+        Dim nome As String = Path.Combine(Path.GetTempPath(), "cfta_" & Guid.NewGuid().ToString("N") & ".db")
+        File.WriteAllBytes(nome, New Byte() {})
+        Dim connessione As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & nome
+        Dim schema As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Fatture.sql"))
+        Esegui(connessione, schema.Split(";"c).Where(Function(s) s.Trim.Length > 0).ToArray)
+        Return connessione
+    End Function
+
+    Friend Sub Esegui(ByVal connessione As String, ByVal ParamArray sql() As String)
+        Dim db As New cOdbcDB With {.Connessione_DB = connessione}
+        db.ExecuteSQLNonQuery(sql)
+    End Sub
+
+    Friend Function Leggi(ByVal connessione As String, ByVal sql As String) As List(Of String())
+        Dim db As New cOdbcDB With {.Connessione_DB = connessione, .stringaSQL = sql}
+        Return db.ElencoDati().Cast(Of String()).ToList
+    End Function
+
+    ''' <summary>
+    ''' Every control of the form, nested ones included.
+    ''' </summary>
+    Friend Function Controlli(ByVal padre As Control) As IEnumerable(Of Control)
+        Return padre.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controlli(c)))
+    End Function
+
+    ''' <summary>
+    ''' A step of Risposte that closes the message box on top and keeps its text in Messaggi.
+    ''' </summary>
+    Friend Function Messaggio(ByVal f As Form) As Boolean
+        Dim testo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If testo Is Nothing Then Return False
+        Messaggi.Add(CStr(testo.GetValue(f)))
+        f.Close()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' A step of Risposte that types into the InputBox on top and confirms it.
+    ''' </summary>
+    Friend Function Digita(ByVal testo As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim casella = Controlli(f).OfType(Of TextBox).FirstOrDefault
+                   If casella Is Nothing OrElse Not f.Controls.OfType(Of Button).Any(Function(b) b.Text = "Cancel") Then Return False
+                   casella.Text = testo
+                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                   Return True
+               End Function
+    End Function
+
+End Module
+
+''' <summary>
+''' Answers the modal dialogs from a Windows Forms timer, which ticks inside their loops: each tick
+''' hands the newest visible form to the next step, and a step that returns True is done.
+''' </summary>
+Friend Class Risposte
+    Implements IDisposable
+
+    Private WithEvents Orologio As New Timer With {.Interval = 100}
+    Private ReadOnly Passi As New Queue(Of Func(Of Form, Boolean))
+
+    Friend Sub New(ByVal ParamArray passi() As Func(Of Form, Boolean))
+        For Each passo In passi
+            Me.Passi.Enqueue(passo)
+        Next
+        Orologio.Start()
+    End Sub
+
+    Friend ReadOnly Property Finite As Boolean
+        Get
+            Return Passi.Count = 0
+        End Get
+    End Property
+
+    Private Sub Orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Orologio.Tick
+        Dim aperte = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList
+        If Passi.Count = 0 OrElse aperte.Count = 0 Then Exit Sub
+        If Passi.Peek()(aperte.Last) Then Passi.Dequeue()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Orologio.Dispose()
+    End Sub
+End Class
