@@ -87,7 +87,7 @@ Partial Class frmDatiTesta
                     txtSedeProvCede.Text = .GetString(25)
                     txtSedeNazioneCede.Text = .GetString(26)
                     txtStabileIndirizzoCede.Text = .GetString(27)
-                    txtStabileComuneCede.Text = .GetString(28)
+                    txtStabileCivicoCede.Text = .GetString(28)
                     txtStabileCapCede.Text = .GetString(29)
                     txtStabileComuneCede.Text = .GetString(30)
                     txtStabileProvCede.Text = .GetString(31)
