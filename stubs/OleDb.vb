@@ -153,11 +153,12 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' SQLite keeps a single as a double; Jet hands back the column's own type.
+        ''' SQLite keeps a single as a double, or as an integer when it has no decimals; Jet hands
+        ''' back the column's own type.
         ''' </summary>
         Public Function GetValue(ByVal i As Integer) As Object
             Dim valore As Object = Sqlite.GetValue(i)
-            If TypeOf valore Is Double AndAlso Sqlite.GetDataTypeName(i) = "SINGLE" Then Return CSng(valore)
+            If Sqlite.GetDataTypeName(i) = "SINGLE" AndAlso Not TypeOf valore Is DBNull Then Return CSng(valore)
             Return valore
         End Function
 

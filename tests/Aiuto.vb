@@ -32,6 +32,16 @@ Friend Module Aiuto
     End Function
 
     ''' <summary>
+    ''' Closes what a test left open, so that the next one starts with no form.
+    ''' </summary>
+    Friend Sub ChiudiTutto()
+        For Each f In Application.OpenForms.Cast(Of Form).ToList
+            f.Close()
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
     ''' Every control of the form, nested ones included.
     ''' </summary>
     Friend Function Controlli(ByVal padre As Control) As IEnumerable(Of Control)

@@ -2,6 +2,11 @@
 ''' The company-data job: cFattXelettr.ApriFormDati and frmDatiTesta on Generali.
 ''' </summary>
 Public Class DatiAziendaTest
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ChiudiTutto()
+    End Sub
 
     Private Function Apri(ByVal connessione As String) As frmDatiTesta
         Dim fattura As New cFattXelettr With {.ConnessioneDB = connessione}
@@ -26,7 +31,7 @@ Public Class DatiAziendaTest
             caselle(i).Text = Chr(65 + i \ 26) & Chr(65 + i Mod 26)
         Next
         frm.txtDataAlboCede.Text = "25/12/2020"
-        frm.txtReaCapitaleCEDE.Text = "1500,50"
+        frm.txtReaCapitaleCEDE.Text = "1500"
         frm.cmbRegimeFiscale.SelectedValue = "RF02"
         frm.cmbReaSocioUnicoCede.SelectedValue = "SU"
         frm.cmbReaLiquidazioneCede.SelectedValue = "LN"
@@ -44,7 +49,7 @@ Public Class DatiAziendaTest
             Assert.Equal(caselle(i).Name & "=" & Chr(65 + i \ 26) & Chr(65 + i Mod 26), caselle(i).Name & "=" & caselle(i).Text)
         Next
         Assert.Equal("25/12/2020", frm.txtDataAlboCede.Text)
-        Assert.Equal("1500,50", frm.txtReaCapitaleCEDE.Text)
+        Assert.Equal("1500,00", frm.txtReaCapitaleCEDE.Text)
         Assert.Equal({"RF02", "SU", "LN", "TZ"}, {frm.cmbRegimeFiscale.SelectedValue, frm.cmbReaSocioUnicoCede.SelectedValue, frm.cmbReaLiquidazioneCede.SelectedValue, frm.cmbSoggettoEmittente.SelectedValue})
 
         frm.txtDenominazioneCedente.Text = "NUOVA SRL"
@@ -74,7 +79,6 @@ Public Class DatiAziendaTest
             Esci(frm.txtReaCapitaleCEDE, frm.txtReaNumCede)
             Assert.Equal(caso(1), frm.txtReaCapitaleCEDE.Text)
         Next
-        frm.Close()
     End Sub
 
     <Fact>
@@ -91,7 +95,6 @@ Public Class DatiAziendaTest
         frm.txtDataAlboCede.Text = "28/02/2020"
         Esci(frm.txtDataAlboCede, frm.txtNrAlboCede)
         Assert.Equal("28/02/2020", frm.txtDataAlboCede.Text)
-        frm.Close()
     End Sub
 
 End Class
