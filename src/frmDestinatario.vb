@@ -6,8 +6,8 @@ Friend Class frmDestinatario
     ''' </summary>
     Private WithEvents cerca As cRicerca
     ''' <summary>
-    ''' Starts True, but RicavaId sets it to False as soon as Generali has a row, so Save then
-    ''' issues an UPDATE on DestinatarioFt rather than an INSERT.
+    ''' Starts True, and the search sets it to False when it fills in a recipient on file, so Save
+    ''' then issues an UPDATE on DestinatarioFt rather than an INSERT.
     ''' </summary>
     Private blnNuovo As Boolean = True
     Private strIdGenerali As String = String.Empty
@@ -197,7 +197,6 @@ Friend Class frmDestinatario
             ' With several rows, each pass overwrites the fields, so the last row read wins.
             Do While reader.Read()
                 Dim r As OleDbDataReader
-                blnNuovo = False
                 r = reader
                 Me.strIdGenerali = r.GetInt32(0).ToString
                 Me.txtIdPaese.Text = r.GetString(1)
@@ -266,10 +265,11 @@ Friend Class frmDestinatario
 #End Region
 
     Private Sub cmdEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEsci.Click
-        Me.Close()
-        ' Shown after Close; _Risultato is still False, so the caller sees the operation as not
-        ' completed.
+        ' Shown before Close: under Mono a message box after the Close of this modal form, which
+        ' disposes itself, ends at once and leaves ShowDialog waiting. _Risultato is still False, so
+        ' the caller sees the operation as not completed.
         MessageBox.Show("Procedura interrotta dall'utente.", "Creazione fattura XML", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Me.Close()
     End Sub
 
     ''' <summary>

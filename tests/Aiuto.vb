@@ -21,6 +21,40 @@ Friend Module Aiuto
         Return connessione
     End Function
 
+    ''' <summary>
+    ''' Saves the company data through frmDatiTesta, as its user would, with the send number 41, the
+    ''' file number 00041 and a new folder for the XML files, and returns that folder.
+    ''' </summary>
+    Friend Function Azienda(ByVal connessione As String) As String
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "cfta_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim fattura As New cFattXelettr With {.ConnessioneDB = connessione}
+        fattura.ApriFormDati()
+        Dim frm As frmDatiTesta = Application.OpenForms.OfType(Of frmDatiTesta).Single
+        frm.txtIdFiscaleTrx.Text = "01234567890"
+        frm.txtProgInvio.Text = "41"
+        frm.txtTelTrasmittente.Text = "0612345"
+        frm.txtEmailTrasmittente.Text = "sdi@acme.it"
+        frm.txtIdFiscCedente.Text = "01234567890"
+        frm.txtDenominazioneCedente.Text = "ACME SRL"
+        frm.txtDataAlboCede.Text = "01/01/2020"
+        frm.txtSedeIndirizzoCede.Text = "VIA ROMA"
+        frm.txtSedeCapCede.Text = "00100"
+        frm.txtSedeComuneCede.Text = "ROMA"
+        frm.txtProgressivoUnivoco.Text = "00041"
+        frm.txtCartellaFile.Text = cartella
+        Using New Risposte(AddressOf Messaggio)
+            frm.cmdSalva.PerformClick()
+        End Using
+        frm.Close()
+        Return cartella
+    End Function
+
+    Friend Sub CreaXml(ByVal connessione As String)
+        Dim fattura As New cFattXelettr With {.ConnessioneDB = connessione}
+        fattura.CreaXml()
+    End Sub
+
     Friend Sub Esegui(ByVal connessione As String, ByVal ParamArray sql() As String)
         Dim db As New cOdbcDB With {.Connessione_DB = connessione}
         db.ExecuteSQLNonQuery(sql)
@@ -60,6 +94,13 @@ Friend Module Aiuto
     End Function
 
     ''' <summary>
+    ''' Clicks once the current tick has returned, since the click may open a modal dialog of its own.
+    ''' </summary>
+    Friend Sub Premi(ByVal frm As Form, ByVal pulsante As Object)
+        frm.BeginInvoke(New Action(Sub() pulsante.PerformClick()))
+    End Sub
+
+    ''' <summary>
     ''' A step of Risposte that types into the InputBox on top and confirms it.
     ''' </summary>
     Friend Function Digita(ByVal testo As String) As Func(Of Form, Boolean)
@@ -76,13 +117,15 @@ End Module
 
 ''' <summary>
 ''' Answers the modal dialogs from a Windows Forms timer, which ticks inside their loops: each tick
-''' hands the newest visible form to the next step, and a step that returns True is done.
+''' hands the newest visible form to the next step, and a step that returns True is done. Past
+''' its time it closes every form, so that a test that waits for a dialog fails instead of hanging.
 ''' </summary>
 Friend Class Risposte
     Implements IDisposable
 
     Private WithEvents Orologio As New Timer With {.Interval = 100}
     Private ReadOnly Passi As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly Scadenza As DateTime = DateTime.Now.AddSeconds(30)
 
     Friend Sub New(ByVal ParamArray passi() As Func(Of Form, Boolean))
         For Each passo In passi
@@ -99,6 +142,7 @@ Friend Class Risposte
 
     Private Sub Orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Orologio.Tick
         Dim aperte = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList
+        If DateTime.Now > Scadenza Then aperte.ForEach(Sub(f) f.Close())
         If Passi.Count = 0 OrElse aperte.Count = 0 Then Exit Sub
         If Passi.Peek()(aperte.Last) Then Passi.Dequeue()
     End Sub
