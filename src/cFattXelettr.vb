@@ -85,8 +85,8 @@ Public Class cFattXelettr
                 End If
                 CorpoFattura(Scrittore, intNodi)
                 Debug.Print(intNodi)
-                ' Closes the root and every body still counted before ending the document.
-                ' ResettaDB runs only after the file is complete and closed.
+                ' Closes the root before ending the document. ResettaDB runs only after the file
+                ' is complete and closed.
                 ChiudiTag(Scrittore, intNodi)
                 .WriteEndDocument()
                 .Close()
@@ -100,8 +100,8 @@ Public Class cFattXelettr
     ''' Closes exactly intNum open elements, then resets the caller's counter to zero through ByRef.
     ''' Every element left open across method boundaries must be counted up when opened and down
     ''' when closed. Closing one more element than is open makes WriteEndElement throw. Example:
-    ''' after a successful header intNodi is 1 (the root); after two invoices it is 3, because each
-    ''' invoice adds 3 in DatiGeneraliFT and takes 2 away.
+    ''' after a successful header intNodi is 1 (the root); after two invoices it is still 1, because
+    ''' each invoice adds 3 in DatiGeneraliFT and takes 3 away.
     ''' </summary>
     Private Sub ChiudiTag(ByRef Scrivi As Xml.XmlTextWriter, ByRef intNum As Integer)
 
@@ -624,9 +624,9 @@ Public Class cFattXelettr
 
     ''' <summary>
     ''' Writes one FatturaElettronicaBody per Testata row, in date then number order. DatiGeneraliFT
-    ''' counts the body in intNodi, and the body element is not closed in this loop, so the counter
-    ''' is one higher after each invoice. ChiudiTag in CreaXml later closes whatever the counter
-    ''' holds, together with the root. Returns False and writes nothing when Testata has no rows.
+    ''' opens the body and counts it in intNodi, and the body closes at the end of its own pass, so
+    ''' after each invoice the counter holds the root alone, which ChiudiTag in CreaXml closes.
+    ''' Returns False and writes nothing when Testata has no rows.
     ''' </summary>
     Private Function CorpoFattura(ByRef Scrittore As Xml.XmlTextWriter, ByRef intNodi As Integer) As Boolean
         Dim risultato As ArrayList
@@ -698,7 +698,7 @@ Public Class cFattXelettr
                     .WriteEndElement()
                 End If
                 ' Closes DatiGenerali opened in DatiGeneraliFT. The decrement balances the count
-                ' taken there, and the body stays counted.
+                ' taken there, and the body stays counted until the end of the pass.
                 .WriteEndElement()
                 intNodi -= 1
 
@@ -730,6 +730,10 @@ Public Class cFattXelettr
 
                 'Allegati
                 Allegati(Scrittore, vF)
+
+                ' Closes the FatturaElettronicaBody opened in DatiGeneraliFT.
+                .WriteEndElement()
+                intNodi -= 1
 
             Next
 
@@ -1117,13 +1121,10 @@ Public Class cFattXelettr
                 vR = CType(risultato.Item(Indice), String())
                 ' Controllo keeps the last idDocumento seen, and an empty value means no row yet,
                 ' so the first row always opens an element. A row with the same idDocumento as the
-                ' one before adds only a RiferimentoNumeroLinea and skips the IdDocumento block.
+                ' one before adds only its RiferimentoNumeroLinea to the open element.
                 If Controllo("IdDocumento") = "" Or Controllo("IdDocumento") <> vR(2) Then
                     .WriteStartElement(strTipo)
                     Controllo("IdDocumento") = vR(2)
-                    blnNodoaperto = False
-                Else
-                    blnNodoaperto = True
                 End If
 
                 ' A line reference of 0 writes no RiferimentoNumeroLinea. A line number equal to
@@ -1137,6 +1138,9 @@ Public Class cFattXelettr
                     End If
                 End If
 
+                ' The element stays open while the next row is of the same document, so all its
+                ' RiferimentoNumeroLinea come ahead of the IdDocumento block, which closes it.
+                blnNodoaperto = Indice < risultato.Count - 1 AndAlso CType(risultato.Item(Indice + 1), String())(2) = vR(2)
                 If Not blnNodoaperto Then
                     .WriteStartElement("IdDocumento")
                     .WriteString(vR(2))
@@ -1761,9 +1765,9 @@ Public Class cFattXelettr
         Dim vP() As String
         Dim Controllo As New Hashtable
 
-        ' Rows are ordered by payment condition so instalments of one condition are adjacent. A
-        ' new DatiPagamento with its CondizioniPagamento opens each time the condition changes,
-        ' and every row then adds one DettaglioPagamento.
+        ' Rows are ordered by payment condition so instalments of one condition are adjacent. Each
+        ' time the condition changes the DatiPagamento before closes and a new one opens with its
+        ' CondizioniPagamento, and every row then adds one DettaglioPagamento.
         StringaSQL = "Select * from DatiPagamento where idFatt=" & strIdFt & " order by CondizioniPagamento,DataScadenzaPagamento;"
 
         risultato = XmlEsiti()
@@ -1783,6 +1787,7 @@ Public Class cFattXelettr
 
                 vP = CType(risultato.Item(Indice), String())
                 If Controllo("CondizioniPagamento") = "" Or Controllo("CondizioniPagamento") <> vP(1) Then
+                    If Indice > 0 Then .WriteEndElement()
                     .WriteStartElement("DatiPagamento")
                     .WriteStartElement("CondizioniPagamento")
                     .WriteString(vP(1))
