@@ -94,6 +94,23 @@ Friend Module Aiuto
     End Function
 
     ''' <summary>
+    ''' The sixteen recipient boxes of frmDestinatario, in the column order of DestinatarioFt.
+    ''' </summary>
+    Friend Function CaselleDestinatario(ByVal frm As frmDestinatario) As TextBox()
+        Return {frm.txtCodDestinatario, frm.txtCodInterno, frm.txtIdPaeseDest, frm.txtIdFiscDest, frm.txtCodFiscDest,
+                frm.txtDenominazioneDest, frm.txtNomeDest, frm.txtCognomeDest, frm.txtTitoloDest, frm.txtCodEORIDest,
+                frm.txtSedeIndirizzoDest, frm.txtSedeCivicoDest, frm.txtSedeCapDest, frm.txtSedeComuneDest,
+                frm.txtSedeProvDest, frm.txtSedeNazioneDest}
+    End Function
+
+    Friend Sub CompilaDestinatario(ByVal frm As frmDestinatario, ByVal valori() As String)
+        Dim caselle As TextBox() = CaselleDestinatario(frm)
+        For i As Integer = 0 To caselle.Length - 1
+            caselle(i).Text = valori(i)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Clicks once the current tick has returned, since the click may open a modal dialog of its own.
     ''' </summary>
     Friend Sub Premi(ByVal frm As Form, ByVal pulsante As Object)

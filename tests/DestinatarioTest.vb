@@ -20,10 +20,7 @@ Public Class DestinatarioTest
     End Function
 
     Private Shared Function Destinatario(ByVal frm As frmDestinatario) As String()
-        Return {frm.txtCodDestinatario.Text, frm.txtCodInterno.Text, frm.txtIdPaeseDest.Text, frm.txtIdFiscDest.Text, frm.txtCodFiscDest.Text,
-                frm.txtDenominazioneDest.Text, frm.txtNomeDest.Text, frm.txtCognomeDest.Text, frm.txtTitoloDest.Text, frm.txtCodEORIDest.Text,
-                frm.txtSedeIndirizzoDest.Text, frm.txtSedeCivicoDest.Text, frm.txtSedeCapDest.Text, frm.txtSedeComuneDest.Text,
-                frm.txtSedeProvDest.Text, frm.txtSedeNazioneDest.Text}
+        Return CaselleDestinatario(frm).Select(Function(c) c.Text).ToArray
     End Function
 
     Private Shared ReadOnly Rossi As String() = {"ABC1234", "C001", "IT", "09876543210", "", "ROSSI SPA", "", "", "", "", "VIA VERDI", "3", "20100", "MILANO", "MI", "IT"}
@@ -42,17 +39,7 @@ Public Class DestinatarioTest
         Messaggi.Clear()
         Using New Risposte(SuDestinatario(Sub(frm)
                                               mostrati = {frm.txtIdFiscaleTrx.Text, frm.txtTelTrasmittente.Text, frm.txtProgInvio.Text, frm.txtProgressivoUnivoco.Text}
-                                              frm.txtCodDestinatario.Text = "ABC1234"
-                                              frm.txtCodInterno.Text = "C001"
-                                              frm.txtIdPaeseDest.Text = "IT"
-                                              frm.txtIdFiscDest.Text = "09876543210"
-                                              frm.txtDenominazioneDest.Text = "ROSSI SPA"
-                                              frm.txtSedeIndirizzoDest.Text = "VIA VERDI"
-                                              frm.txtSedeCivicoDest.Text = "3"
-                                              frm.txtSedeCapDest.Text = "20100"
-                                              frm.txtSedeComuneDest.Text = "MILANO"
-                                              frm.txtSedeProvDest.Text = "MI"
-                                              frm.txtSedeNazioneDest.Text = "IT"
+                                              CompilaDestinatario(frm, Rossi)
                                               frm.cmdSalva.PerformClick()
                                               generali = Leggi(connessione, "select dt_CodiceDestinatario, cc_da_fi_IdCodice, cc_da_a_Denominazione, cc_sede_Comune, dt_ProgressivoInvio, ProgressivoUnivocoFile from Generali")
                                           End Sub), AddressOf Messaggio)

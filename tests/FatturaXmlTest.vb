@@ -19,15 +19,7 @@ Public Class FatturaXmlTest
         Using New Risposte(Function(f)
                                Dim frm = TryCast(f, frmDestinatario)
                                If frm Is Nothing Then Return False
-                               frm.txtCodDestinatario.Text = "ABC1234"
-                               frm.txtIdPaeseDest.Text = "IT"
-                               frm.txtIdFiscDest.Text = idCodice
-                               frm.txtCodFiscDest.Text = codiceFiscale
-                               frm.txtDenominazioneDest.Text = "ROSSI SPA"
-                               frm.txtSedeIndirizzoDest.Text = "VIA VERDI"
-                               frm.txtSedeCapDest.Text = "20100"
-                               frm.txtSedeComuneDest.Text = "MILANO"
-                               frm.txtSedeNazioneDest.Text = "IT"
+                               CompilaDestinatario(frm, {"ABC1234", "", "IT", idCodice, codiceFiscale, "ROSSI SPA", "", "", "", "", "VIA VERDI", "3", "20100", "MILANO", "MI", "IT"})
                                frm.cmdSalva.PerformClick()
                                Return True
                            End Function, AddressOf Messaggio)
