@@ -151,12 +151,6 @@ Friend Class Risposte
         Orologio.Start()
     End Sub
 
-    Friend ReadOnly Property Finite As Boolean
-        Get
-            Return Passi.Count = 0
-        End Get
-    End Property
-
     Private Sub Orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Orologio.Tick
         Dim aperte = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList
         If DateTime.Now > Scadenza Then aperte.ForEach(Sub(f) f.Close())
