@@ -28,9 +28,7 @@ Friend Module Aiuto
     Friend Function Azienda(ByVal connessione As String) As String
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "cfta_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(cartella)
-        Dim fattura As New cFattXelettr With {.ConnessioneDB = connessione}
-        fattura.ApriFormDati()
-        Dim frm As frmDatiTesta = Application.OpenForms.OfType(Of frmDatiTesta).Single
+        Dim frm As frmDatiTesta = ApriDatiAzienda(connessione)
         frm.txtIdFiscaleTrx.Text = "01234567890"
         frm.txtProgInvio.Text = "41"
         frm.txtTelTrasmittente.Text = "0612345"
@@ -48,6 +46,15 @@ Friend Module Aiuto
         End Using
         frm.Close()
         Return cartella
+    End Function
+
+    ''' <summary>
+    ''' Opens the company-data form as the calling program does, and returns it.
+    ''' </summary>
+    Friend Function ApriDatiAzienda(ByVal connessione As String) As frmDatiTesta
+        Dim fattura As New cFattXelettr With {.ConnessioneDB = connessione}
+        fattura.ApriFormDati()
+        Return Application.OpenForms.OfType(Of frmDatiTesta).Single
     End Function
 
     Friend Sub CreaXml(ByVal connessione As String)

@@ -8,12 +8,6 @@ Public Class DatiAziendaTest
         ChiudiTutto()
     End Sub
 
-    Private Function Apri(ByVal connessione As String) As frmDatiTesta
-        Dim fattura As New cFattXelettr With {.ConnessioneDB = connessione}
-        fattura.ApriFormDati()
-        Return Application.OpenForms.OfType(Of frmDatiTesta).Single
-    End Function
-
     Private Shared Function CaselleDi(ByVal frm As Form) As List(Of TextBox)
         Return Controlli(frm).OfType(Of TextBox).Where(Function(t) t.Name <> "txtReaCapitaleCEDE").OrderBy(Function(t) t.Name).ToList
     End Function
@@ -21,7 +15,7 @@ Public Class DatiAziendaTest
     <Fact>
     Public Sub SalvaERileggeIDatiDiTutteLeSchede()
         Dim connessione As String = NuovoDb()
-        Dim frm As frmDatiTesta = Apri(connessione)
+        Dim frm As frmDatiTesta = ApriDatiAzienda(connessione)
         Assert.Equal(4, frm.tabSchede.TabPages.Count)
         Assert.Equal(18, frm.cmbRegimeFiscale.Items.Count)
         Assert.Equal("RF01", frm.cmbRegimeFiscale.SelectedValue)
@@ -43,7 +37,7 @@ Public Class DatiAziendaTest
         frm.cmdExit.PerformClick()
         Assert.Equal({"Dati Aggiornati correttamente."}, Messaggi)
 
-        frm = Apri(connessione)
+        frm = ApriDatiAzienda(connessione)
         caselle = CaselleDi(frm)
         For i As Integer = 0 To caselle.Count - 1
             Assert.Equal(caselle(i).Name & "=" & Chr(65 + i \ 26) & Chr(65 + i Mod 26), caselle(i).Name & "=" & caselle(i).Text)
@@ -73,7 +67,7 @@ Public Class DatiAziendaTest
 
     <Fact>
     Public Sub IlCapitaleSocialeSiRiscriveConDueDecimaliOZero()
-        Dim frm As frmDatiTesta = Apri(NuovoDb())
+        Dim frm As frmDatiTesta = ApriDatiAzienda(NuovoDb())
         For Each caso In {({"abc", "0,00"}), ({"1500", "1500,00"}), ({"1234,5", "1234,50"}), ({"-5", "-5"})}
             frm.txtReaCapitaleCEDE.Text = caso(0)
             Esci(frm.txtReaCapitaleCEDE, frm.txtReaNumCede)
@@ -83,7 +77,7 @@ Public Class DatiAziendaTest
 
     <Fact>
     Public Sub LaDataDiIscrizioneSiSvuotaSeNonEUnaData()
-        Dim frm As frmDatiTesta = Apri(NuovoDb())
+        Dim frm As frmDatiTesta = ApriDatiAzienda(NuovoDb())
         frm.txtDataAlboCede.Focus()
         Application.DoEvents()
         Assert.Equal("##/##/####", frm.txtDataAlboCede.Mask)
