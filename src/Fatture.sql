@@ -1,5 +1,7 @@
 -- Schema of the database that the calling program fills and the library reads (SQLite form of
--- the Access file). Columns are read by position: keep their order.
+-- the Access file). Columns are read by position: keep their order. The last column of the order,
+-- contract, convention, receipt and linked-invoice tables (idOrdine ... idFattColl) holds the id
+-- of the Testata row that the row belongs to.
 
 CREATE TABLE Generali (
   id INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -271,7 +273,8 @@ CREATE TABLE DatiOrdineAcquisto (
   NumItem TEXT,
   CodiceCommessaConvenzione TEXT,
   CodiceCUP TEXT,
-  CodiceCIG TEXT
+  CodiceCIG TEXT,
+  idOrdine INTEGER
 );
 
 CREATE TABLE DatiContratto (
@@ -282,7 +285,8 @@ CREATE TABLE DatiContratto (
   NumItem TEXT,
   CodiceCommessaConvenzione TEXT,
   CodiceCUP TEXT,
-  CodiceCIG TEXT
+  CodiceCIG TEXT,
+  idContratto INTEGER
 );
 
 CREATE TABLE DatiConvenzione (
@@ -293,7 +297,8 @@ CREATE TABLE DatiConvenzione (
   NumItem TEXT,
   CodiceCommessaConvenzione TEXT,
   CodiceCUP TEXT,
-  CodiceCIG TEXT
+  CodiceCIG TEXT,
+  idConvenzione INTEGER
 );
 
 CREATE TABLE DatiRicezione (
@@ -304,7 +309,8 @@ CREATE TABLE DatiRicezione (
   NumItem TEXT,
   CodiceCommessaConvenzione TEXT,
   CodiceCUP TEXT,
-  CodiceCIG TEXT
+  CodiceCIG TEXT,
+  idRicezione INTEGER
 );
 
 CREATE TABLE DatiFattureCollegate (
@@ -315,5 +321,6 @@ CREATE TABLE DatiFattureCollegate (
   NumItem TEXT,
   CodiceCommessaConvenzione TEXT,
   CodiceCUP TEXT,
-  CodiceCIG TEXT
+  CodiceCIG TEXT,
+  idFattColl INTEGER
 );

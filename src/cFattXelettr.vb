@@ -1095,10 +1095,11 @@ Public Class cFattXelettr
 
         Dim blnNodoaperto As Boolean = False
 
-        ' Reads every row of the table named by strTipo, and the same name becomes the element
-        ' name, so table and element must share it. The rows are ordered by idDocumento so that
-        ' rows for one document are adjacent; the grouping below depends on this order.
-        StringaSQL = "SELECT " & strTipo & ".* FROM " & strTipo & " Order by idDocumento,RiferimentoNumeroLinea ;"
+        ' Reads the rows of the current invoice from the table named by strTipo, whose column
+        ' strNomeChiave holds the invoice id, and the same name becomes the element name, so table
+        ' and element must share it. The rows are ordered by idDocumento so that rows for one
+        ' document are adjacent; the grouping below depends on this order.
+        StringaSQL = "SELECT " & strTipo & ".* FROM " & strTipo & " where " & strNomeChiave & "=" & strIdFt & " Order by idDocumento,RiferimentoNumeroLinea ;"
 
         risultato = XmlEsiti()
 
@@ -1125,10 +1126,11 @@ Public Class cFattXelettr
                 If Controllo("IdDocumento") = "" Or Controllo("IdDocumento") <> vR(2) Then
                     .WriteStartElement(strTipo)
                     Controllo("IdDocumento") = vR(2)
+                    Controllo("RiferimentoNumeroLinea") = String.Empty
                 End If
 
                 ' A line reference of 0 writes no RiferimentoNumeroLinea. A line number equal to
-                ' the previous one is not repeated.
+                ' the previous one of the same document is not repeated.
                 If vR(1) <> 0 Then
                     If Controllo("RiferimentoNumeroLinea") = "" Or Controllo("RiferimentoNumeroLinea") <> vR(1) Then
                         .WriteStartElement("RiferimentoNumeroLinea")

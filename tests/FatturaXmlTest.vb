@@ -50,8 +50,10 @@ Public Class FatturaXmlTest
             "insert into DatiPagamento (CondizioniPagamento, ModalitaPagamento, DataScadenzaPagamento, ImportoPagamento, idFatt) values ('TP01', 'MP05', '2026-12-31', 40, 1)",
             "insert into DatiPagamento (CondizioniPagamento, ModalitaPagamento, DataScadenzaPagamento, ImportoPagamento, idFatt) values ('TP01', 'MP05', '2027-01-31', 40, 1)",
             "insert into DatiPagamento (CondizioniPagamento, ModalitaPagamento, DataScadenzaPagamento, ImportoPagamento, IBAN, idFatt) values ('TP02', 'MP05', '2026-12-15', 42, 'IT60X0542811101000000123456', 1)",
-            "insert into DatiOrdineAcquisto (RiferimentoNumeroLinea, idDocumento, Data, CodiceCIG) values (1, 'ORD-7', '2026-11-20', 'Z123')",
-            "insert into DatiOrdineAcquisto (RiferimentoNumeroLinea, idDocumento, Data, CodiceCIG) values (2, 'ORD-7', '2026-11-20', 'Z123')")
+            "insert into DatiOrdineAcquisto (RiferimentoNumeroLinea, idDocumento, Data, CodiceCIG, idOrdine) values (1, 'ORD-7', '2026-11-20', 'Z123', 1)",
+            "insert into DatiOrdineAcquisto (RiferimentoNumeroLinea, idDocumento, Data, CodiceCIG, idOrdine) values (2, 'ORD-7', '2026-11-20', 'Z123', 1)",
+            "insert into DatiOrdineAcquisto (RiferimentoNumeroLinea, idDocumento, idOrdine) values (2, 'ORD-8', 1)",
+            "insert into DatiOrdineAcquisto (RiferimentoNumeroLinea, idDocumento, idOrdine) values (0, 'ORD-9', 2)")
 
         Dim xml As XDocument = Genera(connessione, cartella, "09876543210", "")
 
@@ -66,9 +68,11 @@ Public Class FatturaXmlTest
         Assert.Equal({"DatiGenerali", "DatiBeniServizi", "DatiPagamento", "DatiPagamento"}, Nomi(prima))
         Dim documento As XElement = prima.Element("DatiGenerali").Element("DatiGeneraliDocumento")
         Assert.Equal({"TD01", "EUR", "2026-12-01", "1", "122.00", "VENDITA"}, documento.Elements.Select(Function(e) e.Value))
-        Dim ordine As XElement = prima.Element("DatiGenerali").Elements("DatiOrdineAcquisto").Single
-        Assert.Equal({"1", "2", "ORD-7", "2026-11-20", "Z123"}, ordine.Elements.Select(Function(e) e.Value))
-        Assert.Equal({"RiferimentoNumeroLinea", "RiferimentoNumeroLinea", "IdDocumento", "Data", "CodiceCIG"}, Nomi(ordine))
+        Dim ordini = prima.Element("DatiGenerali").Elements("DatiOrdineAcquisto").ToList
+        Assert.Equal({"ORD-7", "ORD-8"}, ordini.Select(Function(o) o.Element("IdDocumento").Value))
+        Assert.Equal({"1", "2", "ORD-7", "2026-11-20", "Z123"}, ordini(0).Elements.Select(Function(e) e.Value))
+        Assert.Equal({"RiferimentoNumeroLinea", "RiferimentoNumeroLinea", "IdDocumento", "Data", "CodiceCIG"}, Nomi(ordini(0)))
+        Assert.Equal({"2", "ORD-8"}, ordini(1).Elements.Select(Function(e) e.Value))
         Dim riga As XElement = prima.Element("DatiBeniServizi").Elements("DettaglioLinee")(0)
         Assert.Equal({"NumeroLinea", "Descrizione", "Quantita", "PrezzoUnitario", "ScontoMaggiorazione", "PrezzoTotale", "AliquotaIVA", "AltriDatiGestionali"}, Nomi(riga))
         Assert.Equal({"1", "VITI", "10.00", "5.00000", "SC10.005.00", "45.00000", "22.00", "LOTTOL427.500"}, riga.Elements.Select(Function(e) e.Value))
@@ -82,6 +86,7 @@ Public Class FatturaXmlTest
         Dim seconda As XElement = radice.Elements("FatturaElettronicaBody")(1)
         Assert.Equal({"RT01", "10.00", "20.00", "A"}, seconda.Element("DatiGenerali").Element("DatiGeneraliDocumento").Element("DatiRitenuta").Elements.Select(Function(e) e.Value))
         Assert.Equal({"1", "CONSULENZA", "50.00000", "50.00000", "22.00"}, seconda.Element("DatiBeniServizi").Element("DettaglioLinee").Elements.Select(Function(e) e.Value))
+        Assert.Equal({"ORD-9"}, seconda.Element("DatiGenerali").Elements("DatiOrdineAcquisto").Select(Function(e) e.Value))
 
         Assert.Equal({"Fattura XML creata."}, Messaggi.Skip(Messaggi.Count - 1))
         Assert.Empty(Leggi(connessione, "select * from Testata"))
