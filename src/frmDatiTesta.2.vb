@@ -77,8 +77,9 @@ Partial Class frmDatiTesta
                     txtProvAlboCede.Text = .GetString(17)
                     txtNrAlboCede.Text = .GetString(18)
                     ' The date is turned into text implicitly and must fit the mask of
-                    ' txtDataAlboCede, or the masked box rejects characters.
-                    txtDataAlboCede.Text = .GetDateTime(19)
+                    ' txtDataAlboCede, or the masked box rejects characters. A date saved empty
+                    ' is Null and leaves the box blank.
+                    If Not .IsDBNull(19) Then txtDataAlboCede.Text = .GetDateTime(19)
                     cmbRegimeFiscale.SelectedValue = .GetString(20)
                     txtSedeIndirizzoCede.Text = .GetString(21)
                     txtSedeCivicoCede.Text = .GetString(22)
@@ -140,9 +141,9 @@ Partial Class frmDatiTesta
             cmdCollection = Nothing
         Catch ex As Exception
             ' Any exception, such as a DBNull column hitting GetString, stops filling at that
-            ' field. Later fields keep their previous values, and the message goes only to debug
-            ' output.
-            Debug.Print(ex.Message.ToString)
+            ' field. Later fields keep their previous values, and the message is shown so that the
+            ' user knows the data on screen is incomplete.
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             ' The connection is closed here on every path, including the early exit and any
             ' exception.

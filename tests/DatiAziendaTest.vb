@@ -55,6 +55,31 @@ Public Class DatiAziendaTest
         Assert.Equal("NUOVA SRL", righe.Single()(0))
     End Sub
 
+    <Fact>
+    Public Sub SenzaDataDiIscrizioneSalvaERileggeTutto()
+        Dim connessione As String = NuovoDb()
+        Dim riletti As String()
+        Messaggi.Clear()
+        Using New Risposte(AddressOf Messaggio, AddressOf Messaggio)
+            Dim frm As frmDatiTesta = ApriDatiAzienda(connessione)
+            frm.txtDenominazioneCedente.Text = "ACME SRL"
+            frm.txtCartellaFile.Text = "/tmp"
+            frm.cmdSalva.PerformClick()
+            frm.cmdExit.PerformClick()
+            frm = ApriDatiAzienda(connessione)
+            riletti = {frm.txtDataAlboCede.Text, frm.txtCartellaFile.Text}
+            frm.Close()
+            ' A Null that the calling program left in a text column stops the load, and the user
+            ' is told.
+            Esegui(connessione, "update Generali set cp_da_a_Titolo = Null")
+            ApriDatiAzienda(connessione)
+        End Using
+        Assert.Equal({"", "/tmp"}, riletti)
+        Assert.Equal({""}, Leggi(connessione, "select cp_da_DataIscrizioneAlbo from Generali").Single)
+        Assert.Equal(2, Messaggi.Count)
+        Assert.Equal("Dati Aggiornati correttamente.", Messaggi(0))
+    End Sub
+
     ''' <summary>
     ''' Moves the focus from one box to another, as the user's Tab would.
     ''' </summary>
