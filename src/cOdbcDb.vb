@@ -72,11 +72,12 @@ Friend Class cOdbcDB
                     If Reader.IsDBNull(i) Then
                         Dati(i) = ""
                     Else
-                        Dati(i) = Reader.GetString(i)
+                        Dati(i) = CStr(Reader.GetValue(i))
                     End If
                 Next
             Loop
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "cOdbcBD - ElencoDatiOld", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If Not Reader Is Nothing Then
                 Reader.Close()

@@ -57,9 +57,9 @@ Module modListView
                 rVal = True
                 For i As Integer = 0 To arr.Length - 1
                     If Not rs.IsDBNull(i) Then
-                        ' Every non-null column must be text. GetString throws otherwise, and the
-                        ' Catch then fails the whole load.
-                        strRis = rs.GetString(i)
+                        ' Every non-null column is turned into text, whatever its type; numbers
+                        ' and dates then go through the checks below.
+                        strRis = CStr(rs.GetValue(i))
                         If IsNumeric(strRis) Then
 
                         Else

@@ -86,6 +86,19 @@ Public Class DestinatarioTest
     End Sub
 
     <Fact>
+    Public Sub LaRicercaMostraAncheColonneNumericheEDate()
+        Dim connessione As String = NuovoDb()
+        Esegui(connessione, "insert into Testata (id, dg_dgd_Data, dg_dgd_Numero) values (7, '2026-12-01', 'A1')")
+        Dim ricerca As New cRicerca With {.ConnessioneDb = connessione, .strSQL = "select id, dg_dgd_Data, dg_dgd_Numero from Testata"}
+        Dim valori As String() = Nothing
+        AddHandler ricerca.ValoreGenerato, Sub(v) valori = v
+        Using New Risposte(Scegli(True))
+            ricerca.Avvia()
+        End Using
+        Assert.Equal({"7", "01/12/2026", "A1"}, valori)
+    End Sub
+
+    <Fact>
     Public Sub LaRicercaSenzaSceltaLasciaIlDestinatarioComEra()
         Dim connessione As String = NuovoDb()
         Azienda(connessione)

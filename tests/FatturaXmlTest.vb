@@ -103,6 +103,22 @@ Public Class FatturaXmlTest
     End Sub
 
     <Fact>
+    Public Sub ElencoDatiOldLeggeOgniTipoDiColonnaEMostraGliErrori()
+        Dim connessione As String = NuovoDb()
+        Esegui(connessione, "insert into Testata (id, dg_dgd_Numero) values (7, 'A1')")
+        Dim db As New cOdbcDB With {.Connessione_DB = connessione, .stringaSQL = "select id, dg_dgd_Numero from Testata"}
+        Dim letti As String()
+        Messaggi.Clear()
+        Using New Risposte(AddressOf Messaggio)
+            letti = db.ElencoDatiOld()
+            db.stringaSQL = "select * from Manca"
+            db.ElencoDatiOld()
+        End Using
+        Assert.Equal({"7", "A1"}, letti)
+        Assert.Equal(1, Messaggi.Count)
+    End Sub
+
+    <Fact>
     Public Sub SenzaTestataSoloIntestazioneConIdFiscaleOCodiceFiscaleDelCessionario()
         Dim connessione As String = NuovoDb()
         Dim cartella As String = Azienda(connessione)
