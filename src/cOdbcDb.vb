@@ -31,13 +31,14 @@ Friend Class cOdbcDB
 
 #Region "Metodi"
     Private Function Open() As Boolean
-        ' Any exception while opening is turned into False and the details are lost.
+        ' Any exception while opening is shown and turned into False.
         Open = True
         Try
             sConnection = Connessione_DB
             objConn = New OleDbConnection(sConnection)
             objConn.Open()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "cOdbcBD - Open", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Open = False
         End Try
     End Function
@@ -57,7 +58,8 @@ Friend Class cOdbcDB
         Dim Reader As OleDbDataReader = Nothing
         Dim Dati() As String = {""}
 
-        ' If the connection cannot be opened, the single empty string is returned.
+        ' If the connection cannot be opened, the error is shown and the single empty string is
+        ' returned.
         If Not Open() Then Return Dati
 
         Try
@@ -96,8 +98,8 @@ Friend Class cOdbcDB
         Dim Dati() As String = {""}
         Dim raccolta As New ArrayList
 
-        ' If the connection cannot be opened, the caller gets an empty list and no message is
-        ' shown.
+        ' If the connection cannot be opened, Open shows the error and the caller gets an empty
+        ' list.
         If Not Open() Then Return raccolta
 
         Try
@@ -166,13 +168,13 @@ Friend Class cOdbcDB
 
 
             ' With an empty array the loop does not run, the empty transaction is committed and 0
-            ' is returned.
+            ' is returned. Otherwise the counts of all the statements are added up.
             For i = 0 To UBound(strSQL)
                 ' Assign the insert statement to the command object's command text.
                 cmd.CommandText = strSQL(i)
 
                 ' Execute the insert statement.
-                intRecsAffected = cmd.ExecuteNonQuery()
+                intRecsAffected += cmd.ExecuteNonQuery()
             Next
             trans.Commit()
 
@@ -273,6 +275,7 @@ Friend Class cRicerca
             val(0) = ""
             val(1) = ""
         End If
+        frm.Dispose()
 
         ' The event is raised whether the dialog was confirmed or cancelled.
         RaiseEvent ValoreGenerato(val)

@@ -69,6 +69,12 @@ Partial Friend Class frmDatiTesta
 		' Success is judged only by the affected-row count. An update that matches no id counts as
 		' a failure.
 		If intRecordAffected > 0 Then
+			If blnNuovo Then
+				' The row just inserted is the one that a later save of this form updates.
+				blnNuovo = False
+				objDB.stringaSQL = "select max(id) from Generali"
+				strIdGenerali = CType(objDB.ElencoDati()(0), String())(0)
+			End If
 			MessageBox.Show("Dati Aggiornati correttamente.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 		Else
 			MessageBox.Show("Operazione aggiornamento non andata a buon fine.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -114,9 +120,9 @@ Partial Friend Class frmDatiTesta
 
 	Private Sub cmdSfoglia_Click(sender As Object, e As EventArgs) Handles cmdSfoglia.Click
 		dialogCartelle.RootFolder = Environment.SpecialFolder.DesktopDirectory
-		dialogCartelle.ShowDialog()
-		' The trailing backslash is removed, so a drive root such as C:\ is stored as C:.
-		txtCartellaFile.Text = dialogCartelle.SelectedPath.TrimEnd("\"c)
+		' On cancel the box keeps its folder. The trailing backslash is removed, so a drive root
+		' such as C:\ is stored as C:.
+		If dialogCartelle.ShowDialog() = DialogResult.OK Then txtCartellaFile.Text = dialogCartelle.SelectedPath.TrimEnd("\"c)
 	End Sub
 
 	Private Sub txtDataAlboCede_GotFocus(sender As Object, e As EventArgs) Handles txtDataAlboCede.GotFocus
