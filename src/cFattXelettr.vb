@@ -1311,7 +1311,7 @@ Public Class cFattXelettr
     ''' writes them only inside the blocks gated by columns 16 and 34, which are checked. A new
     ''' optional field written outside those blocks needs its own check here.
     ''' </summary>
-    Private Function EsistenzaDatiTasporto(ByRef vT() As String) As Boolean
+    Private Function EsistenzaDatiTrasporto(ByRef vT() As String) As Boolean
 
 
         If vT(15).Length > 0 Then
@@ -1388,7 +1388,7 @@ Public Class cFattXelettr
         Dim Scrive As Xml.XmlTextWriter
         Dim dataConv As DateTime
 
-        If Not EsistenzaDatiTasporto(vT) Then
+        If Not EsistenzaDatiTrasporto(vT) Then
             Exit Sub
         End If
 

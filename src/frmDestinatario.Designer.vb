@@ -35,7 +35,7 @@ Partial Class frmDestinatario
         Me.Label39 = New System.Windows.Forms.Label()
         Me.txtSedeIndirizzoDest = New System.Windows.Forms.TextBox()
         Me.Label40 = New System.Windows.Forms.Label()
-        Me.gboxAnagraficaCedente = New System.Windows.Forms.GroupBox()
+        Me.gboxAnagraficaDest = New System.Windows.Forms.GroupBox()
         Me.txtCodInterno = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.txtCodDestinatario = New System.Windows.Forms.TextBox()
@@ -78,7 +78,7 @@ Partial Class frmDestinatario
         Me.Label3 = New System.Windows.Forms.Label()
         Me.txtIdPaese = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.gboxAnagraficaCedente.SuspendLayout()
+        Me.gboxAnagraficaDest.SuspendLayout()
         Me.TableLayoutPanel2.SuspendLayout()
         Me.Barra.SuspendLayout()
         Me.gboxTrasmittente.SuspendLayout()
@@ -187,46 +187,46 @@ Partial Class frmDestinatario
         Me.Label40.TabIndex = 3
         Me.Label40.Text = "* Indirizzo  :"
         '
-        'gboxAnagraficaCedente
+        'gboxAnagraficaDest
         '
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtCodInterno)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label2)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtCodDestinatario)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label1)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtSedeNazioneDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtNomeDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label41)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label13)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtSedeProvDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtCognomeDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label42)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label14)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtSedeCapDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtCodEORIDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label28)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label15)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtSedeComuneDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtTitoloDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label38)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label12)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtSedeCivicoDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtDenominazioneDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label39)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label8)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtSedeIndirizzoDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label40)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtCodFiscDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label9)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtIdFiscDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label10)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.txtIdPaeseDest)
-        Me.gboxAnagraficaCedente.Controls.Add(Me.Label11)
-        Me.gboxAnagraficaCedente.Location = New System.Drawing.Point(12, 28)
-        Me.gboxAnagraficaCedente.Name = "gboxAnagraficaCedente"
-        Me.gboxAnagraficaCedente.Size = New System.Drawing.Size(698, 229)
-        Me.gboxAnagraficaCedente.TabIndex = 5
-        Me.gboxAnagraficaCedente.TabStop = False
-        Me.gboxAnagraficaCedente.Text = "Destinatario"
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtCodInterno)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label2)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtCodDestinatario)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label1)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtSedeNazioneDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtNomeDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label41)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label13)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtSedeProvDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtCognomeDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label42)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label14)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtSedeCapDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtCodEORIDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label28)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label15)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtSedeComuneDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtTitoloDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label38)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label12)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtSedeCivicoDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtDenominazioneDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label39)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label8)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtSedeIndirizzoDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label40)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtCodFiscDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label9)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtIdFiscDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label10)
+        Me.gboxAnagraficaDest.Controls.Add(Me.txtIdPaeseDest)
+        Me.gboxAnagraficaDest.Controls.Add(Me.Label11)
+        Me.gboxAnagraficaDest.Location = New System.Drawing.Point(12, 28)
+        Me.gboxAnagraficaDest.Name = "gboxAnagraficaDest"
+        Me.gboxAnagraficaDest.Size = New System.Drawing.Size(698, 229)
+        Me.gboxAnagraficaDest.TabIndex = 5
+        Me.gboxAnagraficaDest.TabStop = False
+        Me.gboxAnagraficaDest.Text = "Destinatario"
         '
         'txtCodInterno
         '
@@ -616,14 +616,14 @@ Partial Class frmDestinatario
         Me.Controls.Add(Me.gboxTrasmittente)
         Me.Controls.Add(Me.Barra)
         Me.Controls.Add(Me.TableLayoutPanel2)
-        Me.Controls.Add(Me.gboxAnagraficaCedente)
+        Me.Controls.Add(Me.gboxAnagraficaDest)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Name = "frmDestinatario"
         Me.Text = "Destinatario Fattura"
-        Me.gboxAnagraficaCedente.ResumeLayout(False)
-        Me.gboxAnagraficaCedente.PerformLayout()
+        Me.gboxAnagraficaDest.ResumeLayout(False)
+        Me.gboxAnagraficaDest.PerformLayout()
         Me.TableLayoutPanel2.ResumeLayout(False)
         Me.Barra.ResumeLayout(False)
         Me.Barra.PerformLayout()
@@ -645,7 +645,7 @@ Partial Class frmDestinatario
     Friend WithEvents Label39 As System.Windows.Forms.Label
     Friend WithEvents txtSedeIndirizzoDest As System.Windows.Forms.TextBox
     Friend WithEvents Label40 As System.Windows.Forms.Label
-    Friend WithEvents gboxAnagraficaCedente As System.Windows.Forms.GroupBox
+    Friend WithEvents gboxAnagraficaDest As System.Windows.Forms.GroupBox
     Friend WithEvents txtNomeDest As System.Windows.Forms.TextBox
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents txtCognomeDest As System.Windows.Forms.TextBox

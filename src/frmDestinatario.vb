@@ -84,7 +84,7 @@ Friend Class frmDestinatario
     Private Sub cmdSalva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSalva.Click
         Dim strSQL As String = String.Empty
         Dim clsDb As New cOdbcDB
-        Dim blnRis As Integer = 0
+        Dim intRis As Integer = 0
         If ControlloDati() = False Then Exit Sub
         clsDb.Connessione_DB = Me.ConnessioneDati
         ' Cleared before executing, so any later save from this form updates the row instead of
@@ -112,7 +112,7 @@ Friend Class frmDestinatario
                 "',Nazione='" & Me.txtSedeNazioneDest.Text.Replace("'", "''") & "' where CodDestinatario='" & Me.txtCodDestinatario.Text.Replace("'", "''") & "';"
         End If
         ' This count is overwritten below; only the Generali update decides _Risultato.
-        blnRis = clsDb.ExecuteSQLNonQuery(New String() {strSQL})
+        intRis = clsDb.ExecuteSQLNonQuery(New String() {strSQL})
         ' The progressive numbers stored here are the values RicavaId already incremented, so each
         ' save advances them and the next opening proposes one more.
         strSQL = "Update generali set dt_CodiceDestinatario='" & Me.txtCodDestinatario.Text.Replace("'", "''") & _
@@ -130,8 +130,8 @@ Friend Class frmDestinatario
              "',dt_ct_Telefono='" & Me.txtTelTrasmittente.Text.Replace("'", "''") & "',dt_ct_Mail='" & Me.txtEmailTrasmittente.Text.Replace("'", "''") & _
             "',ProgressivoUnivocoFile='" & Me.txtProgressivoUnivoco.Text.Replace("'", "''") & _
             "' where id=" & strIdGenerali
-        blnRis = clsDb.ExecuteSQLNonQuery(New String() {strSQL})
-        If blnRis > 0 Then
+        intRis = clsDb.ExecuteSQLNonQuery(New String() {strSQL})
+        If intRis > 0 Then
             Me._Risultato = True
         Else
             MessageBox.Show("Operazione aggiornamento non andata a buon fine.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)

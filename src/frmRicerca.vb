@@ -46,7 +46,7 @@ Friend Class frmRicerca
         ApriConnessione = blnConnection
     End Function
 
-    Private Sub frmCerca_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub frmRicerca_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If blnNoRec Then
             Lista.Visible = False
         Else
@@ -54,7 +54,7 @@ Friend Class frmRicerca
         End If
     End Sub
 
-    Private Sub frmCerca_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRicerca_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         If Not LoadListViewFromRecordset(Lista, 0) Then blnNoRec = True
     End Sub
 

@@ -21,7 +21,7 @@ Module modListView
         Dim rs As OleDbDataReader
         Dim arr() As String
         Dim strRis As String = ""
-        Dim strDelimiter As String = "it-IT"
+        Dim strCultura As String = "it-IT"
         Dim tableAlignment As HorizontalAlignment
         Dim ci As System.Globalization.CultureInfo
         Dim dat As System.DateTime
@@ -64,7 +64,7 @@ Module modListView
 
                         Else
                             If IsDate(strRis) Then
-                                ci = New System.Globalization.CultureInfo(strDelimiter)
+                                ci = New System.Globalization.CultureInfo(strCultura)
                                 ' The it-IT patterns are tried in order: full date and time, date
                                 ' with short time, then date only. Each keeps only the short date.
                                 If DateTime.TryParseExact(strRis, "G", ci, Globalization.DateTimeStyles.None, dat) Then
