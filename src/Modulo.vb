@@ -8,7 +8,7 @@ Module Modulo
     Friend Function NumeroVirgola(ByVal strNum As String, ByVal intDec As Integer) As String
 
         Dim strDec As String = String.Empty
-        strDec = CStr(CDbl(strNum).ToString("F" & intDec))
+        strDec = CDbl(strNum).ToString("F" & intDec)
 
         strDec = strDec.Replace(",", ".")
         Return strDec
@@ -42,7 +42,7 @@ Module Modulo
     ''' </summary>
     Friend Sub PopolaCmbBox(ByVal cmbObj As ComboBox)
         Dim objValori As New Collections.ArrayList
-        Dim strBind = cmbObj.Name.ToString
+        Dim strBind = cmbObj.Name
 
         If strBind = "cmbReaSocioUnicoCede" Then
             objValori.Add(New Valori("", ""))

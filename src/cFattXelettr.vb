@@ -69,12 +69,12 @@ Public Class cFattXelettr
             With Scrittore
                 .Formatting = Xml.Formatting.Indented
                 .Indentation = 2
-                .IndentChar = CChar(" ")
+                .IndentChar = " "c
                 .WriteStartDocument()
                 ' The stylesheet reference is relative, so a viewer opening the file looks for the
                 ' .xsl in the same folder.
-                Dim strCorpoCod As String = "type=" & Chr(34) & "text/xsl" & Chr(34) & " href=" & _
-                                                      Chr(34) & "fatturapa_v1.0.xsl" & Chr(34)
+                Dim strCorpoCod As String = "type=" & ControlChars.Quote & "text/xsl" & ControlChars.Quote & " href=" & _
+                                                      ControlChars.Quote & "fatturapa_v1.0.xsl" & ControlChars.Quote
                 .WriteProcessingInstruction("xml-stylesheet", strCorpoCod)
                 ' A failed header has counted nothing, so ChiudiTag closes nothing. ResettaDB is
                 ' not reached, so the staging data stays for another attempt.
@@ -122,16 +122,12 @@ Public Class cFattXelettr
     ''' </summary>
     Private Function XmlEsiti() As ArrayList
         Dim connessione As New cOdbcDB
-        Dim sqlLeggi As String
         Dim risultato As ArrayList
-        Dim eseguiInTrans As Boolean = True
 
-        sqlLeggi = StringaSQL
-
-        Debug.Print(sqlLeggi)
+        Debug.Print(StringaSQL)
         With connessione
             .Connessione_DB = ConnessioneDB
-            .stringaSQL = sqlLeggi
+            .stringaSQL = StringaSQL
             risultato = .ElencoDati
         End With
         connessione = Nothing
@@ -751,64 +747,62 @@ Public Class cFattXelettr
     ''' </summary>
     Private Sub DatiGeneraliFT(ByRef Scrittore As Xml.XmlTextWriter, ByRef intNodi As Integer, ByVal vT() As String)
 
-        Dim Scrive As Xml.XmlTextWriter = Scrittore
-
-        Scrive.WriteStartElement("FatturaElettronicaBody")
+        Scrittore.WriteStartElement("FatturaElettronicaBody")
 
         intNodi += 1
-        Scrive.WriteStartElement("DatiGenerali")
+        Scrittore.WriteStartElement("DatiGenerali")
 
         intNodi += 1
-        Scrive.WriteStartElement("DatiGeneraliDocumento")
+        Scrittore.WriteStartElement("DatiGeneraliDocumento")
 
         intNodi += 1
-        Scrive.WriteStartElement("TipoDocumento")
-        Scrive.WriteString(vT(1))
-        Scrive.WriteEndElement()
+        Scrittore.WriteStartElement("TipoDocumento")
+        Scrittore.WriteString(vT(1))
+        Scrittore.WriteEndElement()
 
-        Scrive.WriteStartElement("Divisa")
-        Scrive.WriteString(vT(2))
-        Scrive.WriteEndElement()
+        Scrittore.WriteStartElement("Divisa")
+        Scrittore.WriteString(vT(2))
+        Scrittore.WriteEndElement()
 
-        Scrive.WriteStartElement("Data")
-        Scrive.WriteString(CDate(vT(3)).ToString("yyyy-MM-dd"))
-        Scrive.WriteEndElement()
+        Scrittore.WriteStartElement("Data")
+        Scrittore.WriteString(CDate(vT(3)).ToString("yyyy-MM-dd"))
+        Scrittore.WriteEndElement()
 
-        Scrive.WriteStartElement("Numero")
-        Scrive.WriteString(vT(4))
-        Scrive.WriteEndElement()
+        Scrittore.WriteStartElement("Numero")
+        Scrittore.WriteString(vT(4))
+        Scrittore.WriteEndElement()
 
 
         If vT(5).Length > 0 Then
-            Scrive.WriteStartElement("DatiRitenuta")
-            Scrive.WriteStartElement("TipoRitenuta")
-            Scrive.WriteString(vT(5))
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("DatiRitenuta")
+            Scrittore.WriteStartElement("TipoRitenuta")
+            Scrittore.WriteString(vT(5))
+            Scrittore.WriteEndElement()
 
-            Scrive.WriteStartElement("ImportoRitenuta")
-            Scrive.WriteString(NumeroVirgola(vT(6), 2))
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("ImportoRitenuta")
+            Scrittore.WriteString(NumeroVirgola(vT(6), 2))
+            Scrittore.WriteEndElement()
 
-            Scrive.WriteStartElement("AliquotaRitenuta")
-            Scrive.WriteString(NumeroVirgola(vT(7), 2))
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("AliquotaRitenuta")
+            Scrittore.WriteString(NumeroVirgola(vT(7), 2))
+            Scrittore.WriteEndElement()
 
-            Scrive.WriteStartElement("CausalePagamento")
-            Scrive.WriteString(vT(8))
-            Scrive.WriteEndElement()
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("CausalePagamento")
+            Scrittore.WriteString(vT(8))
+            Scrittore.WriteEndElement()
+            Scrittore.WriteEndElement()
         End If
 
         If vT(9).Length > 0 Then
-            Scrive.WriteStartElement("DatiBollo")
-            Scrive.WriteStartElement("NumeroBollo")
-            Scrive.WriteString(vT(9))
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("DatiBollo")
+            Scrittore.WriteStartElement("NumeroBollo")
+            Scrittore.WriteString(vT(9))
+            Scrittore.WriteEndElement()
 
-            Scrive.WriteStartElement("ImportoBollo")
-            Scrive.WriteString(NumeroVirgola(vT(10), 2))
-            Scrive.WriteEndElement()
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("ImportoBollo")
+            Scrittore.WriteString(NumeroVirgola(vT(10), 2))
+            Scrittore.WriteEndElement()
+            Scrittore.WriteEndElement()
         End If
 
         'Dettaglio cassa previdenziale
@@ -817,35 +811,33 @@ Public Class cFattXelettr
         ' A zero total or rounding is omitted. An empty column makes CDbl throw, so the numeric
         ' Testata columns must hold a number, 0 when unused.
         If CDbl(vT(11)) <> 0.0 Then
-            Scrive.WriteStartElement("ImportoTotaleDocumento")
-            Scrive.WriteString(NumeroVirgola(vT(11), 2))
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("ImportoTotaleDocumento")
+            Scrittore.WriteString(NumeroVirgola(vT(11), 2))
+            Scrittore.WriteEndElement()
         End If
 
         If CDbl(vT(12)) <> 0.0 Then
-            Scrive.WriteStartElement("Arrotondamento")
-            Scrive.WriteString(NumeroVirgola(vT(12), 2))
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("Arrotondamento")
+            Scrittore.WriteString(NumeroVirgola(vT(12), 2))
+            Scrittore.WriteEndElement()
         End If
 
         If vT(13).Length > 0 Then
-            Scrive.WriteStartElement("Causale")
-            Scrive.WriteString(vT(13))
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("Causale")
+            Scrittore.WriteString(vT(13))
+            Scrittore.WriteEndElement()
         End If
 
         ' CBool accepts "True"/"False" and numeric text (non-zero is True); any other text throws.
         If CBool(vT(14)) = True Then
-            Scrive.WriteStartElement("Art73")
-            Scrive.WriteString("SI")
-            Scrive.WriteEndElement()
+            Scrittore.WriteStartElement("Art73")
+            Scrittore.WriteString("SI")
+            Scrittore.WriteEndElement()
         End If
 
         'fine Dati generali documento
-        Scrive.WriteEndElement()
+        Scrittore.WriteEndElement()
         intNodi -= 1
-
-        Scrive = Nothing
 
     End Sub
 
@@ -1385,16 +1377,13 @@ Public Class cFattXelettr
     End Function
 
     Private Sub DatiTrasporto(ByRef Scrittore As Xml.XmlTextWriter, ByVal vT() As String)
-        Dim Scrive As Xml.XmlTextWriter
         Dim dataConv As DateTime
 
         If Not EsistenzaDatiTrasporto(vT) Then
             Exit Sub
         End If
 
-        Scrive = Scrittore
-
-        With Scrive
+        With Scrittore
 
             .WriteStartElement("DatiTrasporto")
 
@@ -1558,8 +1547,6 @@ Public Class cFattXelettr
             .WriteEndElement()  'Fine Dati trasporto
 
         End With
-
-        Scrive = Nothing
 
     End Sub
 

@@ -42,8 +42,7 @@ Partial Friend Class frmDatiTesta
 			' Debug.Print is compiled only into DEBUG builds.
 			Debug.Print(strSql)
 			' ExecuteSQLNonQuery takes an array, so the single statement is wrapped in one.
-			Dim arySql As String() = New String() {strSql}
-			SqlAry = arySql
+			SqlAry = New String() {strSql}
 		Else
 			' comando modifica dati
 			strSql = "Update generali set dt_Tr_IdPaese='" & SqlTesto(txtIdPaese.Text) & "',dt_Tr_IdCodice='" & SqlTesto(txtIdFiscaleTrx.Text) & "',dt_ProgressivoInvio='" & SqlTesto(txtProgInvio.Text) & "',dt_FormatoTrasmissione='" & SqlTesto(txtFormato.Text) & "',dt_ct_Telefono='" & SqlTesto(txtTelTrasmittente.Text) & "',dt_ct_Mail='" & SqlTesto(txtEmailTrasmittente.Text) & "',cp_da_if_IdPaese='"
@@ -59,8 +58,7 @@ Partial Friend Class frmDatiTesta
 			' number. Only the row with that id is updated.
 			strSql += "ti_da_a_Denominazione='" & SqlTesto(txtDenominazioneInterm.Text) & "',ti_da_a_Nome='" & SqlTesto(txtNomeIntermed.Text) & "',ti_da_a_Cognome='" & SqlTesto(txtCognomeInterm.Text) & "',ti_da_a_Titolo='" & SqlTesto(txtTitoloInterm.Text) & "',ti_da_a_CodEORI='" & SqlTesto(txtEoriInterm.Text) & "',SoggettoEmittente='" & SqlTesto(cmbSoggettoEmittente.SelectedValue) & "',ProgressivoUnivocoFile='" & SqlTesto(txtProgressivoUnivoco.Text) & "',CartellaFileXml='" & SqlTesto(txtCartellaFile.Text) & "' where id=" & strIdGenerali & ";"
 			Debug.Print(strSql)
-			Dim arySql As String() = New String() {strSql}
-			SqlAry = arySql
+			SqlAry = New String() {strSql}
 		End If
 
 		objDB.Connessione_DB = ConnessioneDB

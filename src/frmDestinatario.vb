@@ -1,8 +1,7 @@
 Imports System.Data.OleDb
 Friend Class frmDestinatario
     ''' <summary>
-    ''' Kept in a WithEvents field so that ValoreGenerato from the search reaches this form; clsRic
-    ''' in the search handler is only a local alias of the same instance.
+    ''' Kept in a WithEvents field so that ValoreGenerato from the search reaches this form.
     ''' </summary>
     Private WithEvents cerca As cRicerca
     ''' <summary>
@@ -28,7 +27,6 @@ Friend Class frmDestinatario
     Private Sub mnuRicerche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRicercaPerCodice.Click, mnuRicercaPerCognome.Click, mnuRicercaDenominazione.Click, mnuRicercaPerNome.Click
         Dim strSQL As String = String.Empty
         Dim strSearch As String = String.Empty
-        Dim clsRic As cRicerca
         If sender.Equals(Me.mnuRicercaPerCodice) Then
             strSearch = InputBox("Digitare il codice Cliente", "Ricerca per codice", "")
             ' The pattern has % on both sides, so an empty entry, which is also what Cancel
@@ -45,14 +43,12 @@ Friend Class frmDestinatario
             strSQL = "select * from DestinatarioFt where Nome like('%" & strSearch.Replace("'", "''") & "%')"
         End If
         cerca = New cRicerca
-        clsRic = cerca
-        With clsRic
+        With cerca
             .ConnessioneDb = Me.ConnessioneDati
             .strSQL = strSQL
             .TitoloApplicazione = "Ricerca destinatario fattura..."
             .Avvia()
         End With
-        clsRic = Nothing
     End Sub
     Private Sub cerca_ValoreGenerato(ByVal strVal() As String) Handles cerca.ValoreGenerato
         ' An empty first value means nothing was picked, and the fields keep their current
@@ -196,32 +192,30 @@ Friend Class frmDestinatario
             End If
             ' With several rows, each pass overwrites the fields, so the last row read wins.
             Do While reader.Read()
-                Dim r As OleDbDataReader
-                r = reader
-                Me.strIdGenerali = r.GetInt32(0).ToString
-                Me.txtIdPaese.Text = r.GetString(1)
-                Me.txtIdFiscaleTrx.Text = r.GetString(2)
-                If r.IsDBNull(3) = True Then
+                Me.strIdGenerali = reader.GetInt32(0).ToString
+                Me.txtIdPaese.Text = reader.GetString(1)
+                Me.txtIdFiscaleTrx.Text = reader.GetString(2)
+                If reader.IsDBNull(3) = True Then
                     Me.txtProgInvio.Text = 1
                 Else
-                    If IsNumeric(r.GetString(3)) = True Then
+                    If IsNumeric(reader.GetString(3)) = True Then
                         ' The next send number is stored plus one. For example, "41" shows as 42.
                         ' A null or non-numeric value restarts at 1.
-                        Me.txtProgInvio.Text = CInt(r.GetString(3)) + 1
+                        Me.txtProgInvio.Text = CInt(reader.GetString(3)) + 1
                     Else
                         Me.txtProgInvio.Text = 1
                     End If
                 End If
                 Me.txtTelTrasmittente.Text = EscludiNull(reader, 6)
                 Me.txtEmailTrasmittente.Text = EscludiNull(reader, 7)
-                If r.IsDBNull(73) = True Then
+                If reader.IsDBNull(73) = True Then
                     Me.txtProgressivoUnivoco.Text = "00001"
                 Else
-                    If IsNumeric(r.GetString(73)) = True Then
+                    If IsNumeric(reader.GetString(73)) = True Then
                         Dim intPUnivoco As Integer = 0
                         ' For example, "00041" becomes 42, then "00042". PadLeft never truncates,
                         ' so 99999 becomes "100000", six characters.
-                        intPUnivoco = CInt(r.GetString(73)) + 1
+                        intPUnivoco = CInt(reader.GetString(73)) + 1
                         Me.txtProgressivoUnivoco.Text = intPUnivoco.ToString
                         Me.txtProgressivoUnivoco.Text = Me.txtProgressivoUnivoco.Text.PadLeft(5, "0"c)
                     Else
@@ -243,7 +237,6 @@ Friend Class frmDestinatario
                 Me.txtSedeComuneDest.Text = EscludiNull(reader, 61)
                 Me.txtSedeProvDest.Text = EscludiNull(reader, 62)
                 Me.txtSedeNazioneDest.Text = EscludiNull(reader, 63)
-                r = Nothing
             Loop
             reader.Close()
             reader = Nothing

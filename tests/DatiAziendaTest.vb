@@ -1,5 +1,5 @@
 ''' <summary>
-''' The company-data job: cFattXelettr.ApriFormDati and frmDatiTesta on Generali.
+''' Company data: cFattXelettr.ApriFormDati and frmDatiTesta on Generali.
 ''' </summary>
 Public Class DatiAziendaTest
     Implements IDisposable
