@@ -946,19 +946,13 @@ Public Class cFattXelettr
                 .WriteString(vSM(1))
                 .WriteEndElement()
 
-                If True _
-                      Then
-                    .WriteStartElement("Percentuale")
-                    .WriteString(NumeroVirgola(vSM(2), 2))
-                    .WriteEndElement()
-                End If
+                .WriteStartElement("Percentuale")
+                .WriteString(NumeroVirgola(vSM(2), 2))
+                .WriteEndElement()
 
-                If True _
-                Then
-                    .WriteStartElement("Importo")
-                    .WriteString(NumeroVirgola(vSM(3), 2))
-                    .WriteEndElement()
-                End If
+                .WriteStartElement("Importo")
+                .WriteString(NumeroVirgola(vSM(3), 2))
+                .WriteEndElement()
 
                 .WriteEndElement()
 
@@ -998,19 +992,13 @@ Public Class cFattXelettr
                 .WriteString(vSM(1))
                 .WriteEndElement()
 
-                If True _
-                Then
-                    .WriteStartElement("Percentuale")
-                    .WriteString(NumeroVirgola(vSM(2), 2))
-                    .WriteEndElement()
-                End If
+                .WriteStartElement("Percentuale")
+                .WriteString(NumeroVirgola(vSM(2), 2))
+                .WriteEndElement()
 
-                If True _
-                Then
-                    .WriteStartElement("Importo")
-                    .WriteString(NumeroVirgola(vSM(3), 2))
-                    .WriteEndElement()
-                End If
+                .WriteStartElement("Importo")
+                .WriteString(NumeroVirgola(vSM(3), 2))
+                .WriteEndElement()
 
                 .WriteEndElement()
 
